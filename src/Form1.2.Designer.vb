@@ -1,0 +1,66 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Map1 As System.Windows.Forms.Panel
+    Friend WithEvents Map2 As System.Windows.Forms.Panel
+    Friend WithEvents PanelRoute7 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelEachProvince As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelFirstOut As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelRoute6 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelRoute5 As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelRed As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelGreen As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelBlue As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelPurple As System.Windows.Forms.PictureBox
+    Friend WithEvents PanelGrey As System.Windows.Forms.PictureBox
+    Friend WithEvents ImageListChips As System.Windows.Forms.ImageList
+    Friend WithEvents ImageListCards As System.Windows.Forms.ImageList
+    Friend WithEvents PictureBoxDraw2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxDraw1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxDraw6 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxDraw5 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxDraw4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxDraw3 As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelCardsLeft As System.Windows.Forms.Label
+    Friend WithEvents PanelDisplayCards As System.Windows.Forms.Panel
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanelPlayers As System.Windows.Forms.Panel
+    Friend WithEvents LabelName1 As System.Windows.Forms.Label
+    Friend WithEvents PanelPlayer4 As System.Windows.Forms.Panel
+    Friend WithEvents LabelName4 As System.Windows.Forms.Label
+    Friend WithEvents PanelPlayer3 As System.Windows.Forms.Panel
+    Friend WithEvents LabelName3 As System.Windows.Forms.Label
+    Friend WithEvents PanelPlayer2 As System.Windows.Forms.Panel
+    Friend WithEvents LabelName2 As System.Windows.Forms.Label
+    Friend WithEvents PanelPlayer1 As System.Windows.Forms.Panel
+    Friend WithEvents LabelTurnName As System.Windows.Forms.Label
+    Friend WithEvents ButtonPostmaster As System.Windows.Forms.Button
+    Friend WithEvents ButtonWainwright As System.Windows.Forms.Button
+    Friend WithEvents ButtonCoachman As System.Windows.Forms.Button
+    Friend WithEvents ButtonBailiff As System.Windows.Forms.Button
+    Friend WithEvents PanelAssistanceButtons As System.Windows.Forms.Panel
+    Friend WithEvents LabelTurnInfo As System.Windows.Forms.Label
+    Friend WithEvents LabelNumCards1 As System.Windows.Forms.Label
+    Friend WithEvents LabelNumCards2 As System.Windows.Forms.Label
+    Friend WithEvents LabelNumCards3 As System.Windows.Forms.Label
+    Friend WithEvents LabelNumCards4 As System.Windows.Forms.Label
+    Friend WithEvents PanelHandCards As System.Windows.Forms.Panel
+    Friend WithEvents PanelBottom As System.Windows.Forms.Panel
+    Friend WithEvents PanelCardsPlayed1 As System.Windows.Forms.Panel
+    Friend WithEvents PanelCardsPlayed2 As System.Windows.Forms.Panel
+    Friend WithEvents PanelCardsPlayed3 As System.Windows.Forms.Panel
+    Friend WithEvents PanelCardsPlayed4 As System.Windows.Forms.Panel
+    Friend WithEvents PanelPlayedCards As System.Windows.Forms.Panel
+    Friend WithEvents PanelCardSelector2 As System.Windows.Forms.Panel
+    Friend WithEvents PanelCardSelector1 As System.Windows.Forms.Panel
+    Friend WithEvents ButtonDiscard As System.Windows.Forms.Button
+    Friend WithEvents ButtonScore As System.Windows.Forms.Button
+    Friend WithEvents ImageListCitieNames As System.Windows.Forms.ImageList
+    Friend WithEvents PanelDeck As System.Windows.Forms.Panel
+    Friend WithEvents ButtonEndTurn As System.Windows.Forms.Button
+
+End Class
