@@ -4,12 +4,6 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' One row per chip kind, holding chip values; UpdateChipImages derives an ImageListChips index
-    ''' from the row lengths and from entries equal to -1.
-    ''' </summary>
-    Private ChipLegend()() As Integer
-
-    ''' <summary>
     ''' Computer player's draw choice, reading the hand and the played route of the player whose
     ''' turn it is. With an empty hand it looks for linked display cards; otherwise it scores each
     ''' display card and picks a display card, an assistance or the deck.

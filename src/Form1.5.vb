@@ -9,6 +9,7 @@ Partial Public Class Form1
     Private ChipLegend()() As Integer
 
     Private Enum AssistanceType As Integer
+        None = -1
         Postmaster = 0
         Bailiff = 1
         Coachman = 2
@@ -496,6 +497,24 @@ Partial Public Class Form1
             Next
         Next
 
+    End Sub
+
+    ''' <summary>
+    ''' Draws house slot of a seat on the background image of the city's map panel, as a box in the
+    ''' seat's colour with the seat number, so the houses stay shown whenever the panel repaints.
+    ''' </summary>
+    Private Sub DrawMeeple(ByVal player As Integer, ByVal slot As Integer, ByVal city As Integer)
+        Dim SeatColors() As Color = {Color.Red, Color.RoyalBlue, Color.Gold, Color.LimeGreen}
+        Dim CityPanel As Control = PanelCities.Controls(city)
+        If CityPanel.BackgroundImage Is Nothing Then CityPanel.BackgroundImage = New Bitmap(CityPanel.Width, CityPanel.Height)
+
+        Dim House As New Rectangle(2 + slot * 16, 2, 14, 14)
+        Using Graphic As Graphics = Graphics.FromImage(CityPanel.BackgroundImage), SeatBrush As New SolidBrush(SeatColors(player))
+            Graphic.FillRectangle(SeatBrush, House)
+            Graphic.DrawRectangle(Pens.Black, House)
+            Graphic.DrawString(CStr(player + 1), SystemFonts.DefaultFont, Brushes.Black, House.X + 2, House.Y)
+        End Using
+        CityPanel.Invalidate()
     End Sub
 
     Private Sub Form1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint

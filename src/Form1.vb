@@ -121,10 +121,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Assistance As AssistanceType = AssistanceType.Postmaster
     ''' <summary>
-    ''' Jagged chip array that starts as Nothing. It must be built before any row is indexed.
-    ''' </summary>
-    Private ChipLegend()() As Integer = Nothing
-    ''' <summary>
     ''' Per-turn counters, both starting at zero.
     ''' </summary>
     Private CardsPlayed As Integer = 0

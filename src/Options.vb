@@ -6,7 +6,7 @@
 ''' SetupAvailableSeatNumbers then limits each seat box to the seats still free. The players array
 ''' is the shared state: the seat boxes' handler updates it as choices change, ButtonStart_Click
 ''' rebuilds it from all the controls, saves it and closes with OK, and callers read it through the
-''' default Player property along with Game and ConnectionValue.
+''' default Item property along with Game and ConnectionValue.
 ''' </summary>
 Public Class Options
 
@@ -70,7 +70,7 @@ Public Class Options
     ''' 3 throws, and a negative one falls through and yields an empty PlayerInformation (Seat
     ''' First, Type Human, Name Nothing).
     ''' </summary>
-    Default Public ReadOnly Property Player(ByVal index As Integer) As PlayerInformation
+    Default Public ReadOnly Property Item(ByVal index As Integer) As PlayerInformation
         Get
             If index > -1 Then
                 Return players(index)
