@@ -135,7 +135,7 @@ Partial Public Class Form1
                 Dim AlreadyInHand As Boolean = False
                 For H = 0 To DisplayCards.Length - 1
                     For A = 0 To HandCards.Length - 1
-                        If HandCards(A) = DisplayCards(H) Then AlreadyInHand = True
+                        If HandCards(A) = DisplayCards(X) Then AlreadyInHand = True
                     Next A
                 Next H
                 If AlreadyInHand = False Then

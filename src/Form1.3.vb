@@ -734,10 +734,7 @@ Partial Public Class Form1
 
         If Type <> CardsIndex.None Then
 
-            Dim NewCard As CardsIndex = DrawCard()
-            PanelDisplayCards.Controls(index).Tag = NewCard
-            CType(PanelDisplayCards.Controls(index), PictureBox).Image = ImageListCards.Images(NewCard)
-            CType(PanelDisplayCards.Controls(index), PictureBox).Refresh()
+            DrawNewCard(index)
 
             AddCardToHand(Type)
 

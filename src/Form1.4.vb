@@ -444,6 +444,7 @@ Partial Public Class Form1
                     LabelTurnInfo.Text = "Discard " & cards.Length - 3 & " cards"
                 Else
                     Stage += 1
+                    Return True
                 End If
 
                 If (PlayerOptions(PlayerTurn).Type = Options.PlayerType.Computer) Then
