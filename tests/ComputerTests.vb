@@ -15,9 +15,7 @@ Public Class ComputerTests
         Seat(Board, 1, 2).Tag = Cards("GreenUlm")
         Take(Board, "RedLinz")
         Take(Board, "RedPilsen")
-        For Each FaceUp As PictureBox In Board.PanelDisplayCards.Controls
-            FaceUp.Tag = Card("GreyAugsburg")
-        Next
+        LayFaceUp(Board, "GreyAugsburg")
 
         ClickHandCard(Board, "RedLinz")
         ClickOn(Board.PanelCardSelector1)
@@ -57,9 +55,7 @@ Public Class ComputerTests
         Seat(Board, 1, 2).Tag = Cards("GreenUlm", "GreyAugsburg", "GreyMunchen")
         Take(Board, "RedLinz")
         Take(Board, "RedPilsen")
-        For Each FaceUp As PictureBox In Board.PanelDisplayCards.Controls
-            FaceUp.Tag = Card("GreyKempten")
-        Next
+        LayFaceUp(Board, "GreyKempten")
 
         ClickHandCard(Board, "RedLinz")
         ClickOn(Board.PanelCardSelector1)

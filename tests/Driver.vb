@@ -81,6 +81,21 @@ Friend Module Driver
         ClickOn(board.PictureBoxDraw1)
     End Sub
 
+    ''' <summary>The current player's draw and play: two cards taken face up, one played at an end.</summary>
+    Sub DrawTwoAndPlay(ByVal board As Form1, ByVal first As String, ByVal second As String, ByVal played As String, ByVal routeEnd As Panel)
+        Take(board, first)
+        Take(board, second)
+        ClickHandCard(board, played)
+        ClickOn(routeEnd)
+    End Sub
+
+    ''' <summary>Lays the same card in all six face-up slots.</summary>
+    Sub LayFaceUp(ByVal board As Form1, ByVal name As String)
+        For Each FaceUp As PictureBox In board.PanelDisplayCards.Controls
+            FaceUp.Tag = Card(name)
+        Next
+    End Sub
+
     ''' <summary>Gives the current player cards as draws do, leaving this turn's draws still to come.</summary>
     Sub Deal(ByVal board As Form1, ByVal ParamArray names() As String)
         For Each Name As String In names

@@ -12,10 +12,7 @@ Public Class HumanTurnTests
     ''' <summary>Anna's first turn: Ulm and Augsburg drawn, Ulm played; Bella then plays hers.</summary>
     Private Shared Function AnnasSecondTurn() As Form1
         Dim Board As Form1 = AnnaAgainstBella()
-        Take(Board, "GreenUlm")
-        Take(Board, "GreyAugsburg")
-        ClickHandCard(Board, "GreenUlm")
-        ClickOn(Board.PanelCardSelector1)
+        DrawTwoAndPlay(Board, "GreenUlm", "GreyAugsburg", "GreenUlm", Board.PanelCardSelector1)
         Return Board
     End Function
 
@@ -139,10 +136,7 @@ Public Class HumanTurnTests
     Public Sub ScoringARouteOfFiveRaisesTheCoachAndTakesALengthChip()
         Dim Board As Form1 = AnnaAgainstBella()
         Seat(Board, 0, 2).Tag = Cards("GreenSigmaringen", "GreenUlm", "GreyAugsburg", "GreyMunchen")
-        Take(Board, "RedSalzburg")
-        Take(Board, "RedPilsen")
-        ClickHandCard(Board, "RedSalzburg")
-        ClickOn(Board.PanelCardSelector2)
+        DrawTwoAndPlay(Board, "RedSalzburg", "RedPilsen", "RedSalzburg", Board.PanelCardSelector2)
         Assert.Equal("Score route or continue", Board.LabelTurnInfo.Text)
         Assert.True(Board.ButtonScore.Visible AndAlso Board.ButtonEndTurn.Visible)
 
@@ -161,10 +155,7 @@ Public Class HumanTurnTests
     Public Sub ContinueKeepsTheRouteUnscoredAndEndsTheTurn()
         Dim Board As Form1 = AnnaAgainstBella()
         Seat(Board, 0, 2).Tag = Cards("GreenUlm", "GreyAugsburg")
-        Take(Board, "GreyMunchen")
-        Take(Board, "RedPilsen")
-        ClickHandCard(Board, "GreyMunchen")
-        ClickOn(Board.PanelCardSelector2)
+        DrawTwoAndPlay(Board, "GreyMunchen", "RedPilsen", "GreyMunchen", Board.PanelCardSelector2)
 
         Board.ButtonEndTurn.PerformClick()
 
@@ -179,10 +170,7 @@ Public Class HumanTurnTests
         Dim Board As Form1 = AnnaAgainstBella()
         Deal(Board, "RedLinz", "RedPilsen", "RedBudweis", "BlueBasel", "BlueZurich")
         Seat(Board, 0, 2).Tag = Cards("GreenUlm", "GreyAugsburg")
-        Take(Board, "GreyMunchen")
-        Take(Board, "DarkGreyLodz")
-        ClickHandCard(Board, "GreyMunchen")
-        ClickOn(Board.PanelCardSelector2)
+        DrawTwoAndPlay(Board, "GreyMunchen", "DarkGreyLodz", "GreyMunchen", Board.PanelCardSelector2)
         Board.ButtonScore.PerformClick()
 
         Assert.Equal("Discard", Stage(Board))
@@ -209,10 +197,7 @@ Public Class HumanTurnTests
         Assert.Equal("12", Seat(Board, 0, 4).Text)
         Seat(Board, 0, 4).Text = "2"
         Seat(Board, 0, 2).Tag = Cards("GreyKempten", "BlueZurich")
-        Take(Board, "BlueBasel")
-        Take(Board, "RedPilsen")
-        ClickHandCard(Board, "BlueBasel")
-        ClickOn(Board.PanelCardSelector2)
+        DrawTwoAndPlay(Board, "BlueBasel", "RedPilsen", "BlueBasel", Board.PanelCardSelector2)
         Board.ButtonScore.PerformClick()
 
         Dim Kempten As Control = Board.PanelCities.Controls(CInt(Card("GreyKempten")))
