@@ -349,6 +349,7 @@ Partial Public Class Form1
 
             Map1.BringToFront()
             PanelCities.SendToBack()
+            LabelTurnInfo.BringToFront()
 
             ' Tagging every chip picture None makes UpdateChipImages clear its image; that call
             ' also sets each chip picture Visible again, so hiding them here lasts only until
