@@ -90,7 +90,7 @@ Partial Public Class Form1
                     Select Case PlayerOptions(PlayerTurn).Type
                         Case Options.PlayerType.Human
                             ButtonScore.Visible = True
-                            ButtonEndTurn.Visible = True
+                            ButtonEndTurn.Visible = (AssistanceSelected <> AssistanceType.Wainright)
                     End Select
                 Case TurnStage.Discard
                     'When player buys houses, must discard cards. Allow to select multiple cards. 

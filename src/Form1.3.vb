@@ -706,22 +706,29 @@ Partial Public Class Form1
 
         If PlayerTurn > -1 AndAlso PlayerOptions(PlayerTurn).Type = Options.PlayerType.Human Then
 
-            Dim PictureBoxHandCard As New PictureBox
-            PictureBoxHandCard.Tag = card
-            PictureBoxHandCard.Width = PanelCardSelector1.Width
-            PictureBoxHandCard.Height = PanelHandCards.Height
-            PictureBoxHandCard.Top = 0
-            PictureBoxHandCard.Left = PanelHandCards.Controls.Count * PanelCardSelector1.Width
-            PictureBoxHandCard.Image = ImageListCards.Images(card)
-            AddHandler PictureBoxHandCard.Click, AddressOf PictureBoxHand_Click
-            PanelHandCards.Controls.Add(PictureBoxHandCard)
-            PanelHandCards.Left = 0
-            PanelHandCards.Refresh()
+            AddHandPicture(card)
 
         End If
 
         UpdateGameInfo()
 
+    End Sub
+
+    ''' <summary>
+    ''' Adds a clickable picture of the card to the right of the hand pictures already shown.
+    ''' </summary>
+    Private Sub AddHandPicture(ByVal card As CardsIndex)
+        Dim PictureBoxHandCard As New PictureBox
+        PictureBoxHandCard.Tag = card
+        PictureBoxHandCard.Width = PanelCardSelector1.Width
+        PictureBoxHandCard.Height = PanelHandCards.Height
+        PictureBoxHandCard.Top = 0
+        PictureBoxHandCard.Left = PanelHandCards.Controls.Count * PanelCardSelector1.Width
+        PictureBoxHandCard.Image = ImageListCards.Images(card)
+        AddHandler PictureBoxHandCard.Click, AddressOf PictureBoxHand_Click
+        PanelHandCards.Controls.Add(PictureBoxHandCard)
+        PanelHandCards.Left = 0
+        PanelHandCards.Refresh()
     End Sub
 
     ''' <summary>

@@ -123,8 +123,8 @@ Partial Public Class Form1
     End Property
     ''' <summary>
     ''' Starts the next player's turn. It resets the per-turn counters, advances PlayerTurn, builds
-    ''' the turn label and shows the assistance buttons for humans. Stage is set to Draw, or to
-    ''' Finish when the game has ended.
+    ''' the turn label and shows a human's hand, route and assistance buttons. Stage is set to
+    ''' Draw, or to Finish when the game has ended.
     ''' </summary>
     Private Sub NextTurn()
         Me.Cursor = Cursors.WaitCursor
@@ -163,6 +163,12 @@ Partial Public Class Form1
                 ' Computer players get no assistance buttons. Their moves come from the automated
                 ' routines called in UpdateGameInfo.
                 If (PlayerOptions(PlayerTurn).Type = Options.PlayerType.Human) Then
+                    ' The hand and route panels show this player's own cards.
+                    PanelHandCards.Controls.Clear()
+                    For Each card As CardsIndex In PanelPlayers.Controls(PlayerTurn).Controls(1).Tag
+                        AddHandPicture(card)
+                    Next
+                    Call UpdatePlayedCards()
                     PanelAssistanceButtons.Controls(0).Visible = True
                     ' Postmaster is selected by default, so a human who never picks an assistance
                     ' still draws under the Postmaster rule.

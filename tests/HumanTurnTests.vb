@@ -76,6 +76,23 @@ Public Class HumanTurnTests
     End Sub
 
     <Fact>
+    Public Sub EachHumanPlayerSeesAndPlaysTheirOwnHandAndRoute()
+        Dim Board As Form1 = OpenBoard()
+        NewGame(Board, {"Human", "Human", "Computer", "Computer"}, {"First", "Second", "None", "None"})
+        DrawTwoAndPlay(Board, "GreenUlm", "GreyAugsburg", "GreenUlm", Board.PanelCardSelector1)
+        Assert.Equal("Bella's turn", Board.LabelTurnName.Text)
+        Assert.Equal(0, Board.PanelHandCards.Controls.Count)
+
+        DrawTwoAndPlay(Board, "RedLinz", "GreyKempten", "GreyKempten", Board.PanelCardSelector1)
+
+        Assert.Equal("GreyKempten", Names(Seat(Board, 1, 2).Tag))
+        Assert.Equal("RedLinz", Names(Seat(Board, 1, 1).Tag))
+        Assert.Equal("Anna's turn", Board.LabelTurnName.Text)
+        Assert.Equal("GreyAugsburg", Names(From Picture As Control In Board.PanelHandCards.Controls Select Picture.Tag))
+        Assert.Equal("GreenUlm", Names(From Picture As Control In Board.PanelPlayedCards.Controls Select Picture.Tag))
+    End Sub
+
+    <Fact>
     Public Sub WainwrightCountsTheRouteTwoCardsLongerWhenTheCoachIsUpgraded()
         Dim Board As Form1 = AnnaAgainstBella()
         Seat(Board, 0, 3).Text = "3"
@@ -87,6 +104,8 @@ Public Class HumanTurnTests
         ClickHandCard(Board, "GreyMunchen")
         ClickOn(Board.PanelCardSelector2)
         Assert.Equal("Score your route", Board.LabelTurnInfo.Text)
+        Assert.True(Board.ButtonScore.Visible)
+        Assert.False(Board.ButtonEndTurn.Visible)
         Board.ButtonScore.PerformClick()
 
         Assert.Equal("4", Seat(Board, 0, 3).Text)
