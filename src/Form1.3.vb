@@ -62,7 +62,7 @@ Partial Public Class Form1
                         Weights(I) -= 4
                     ElseIf CardsLink(PanelDisplayCards.Controls(I).Tag, HandCards(J)) Then
                         CardSelect = PanelDisplayCards.Controls(I).Tag
-                        If CardSelect >= 7 AndAlso CardSelect >= 14 Then
+                        If CardSelect >= 7 AndAlso CardSelect <= 14 Then
                             Weights(I) += 1
                         Else
                             Weights(I) += 2
@@ -78,7 +78,7 @@ Partial Public Class Form1
                         Weights(I) -= 4
                     ElseIf CardsLink(PanelDisplayCards.Controls(I).Tag, BoardCards(J)) Then
                         CardSelect = PanelDisplayCards.Controls(I).Tag
-                        If CardSelect >= 7 AndAlso CardSelect >= 14 Then
+                        If CardSelect >= 7 AndAlso CardSelect <= 14 Then
                             Weights(I) += 1
                         Else
                             Weights(I) += 2

@@ -71,7 +71,9 @@ Partial Public Class Form1
             ' NextTurn lands on the first occupied seat.
             Call NextTurn()
         Catch ex As Exception
-
+            ' A game that could not be set up is not in progress, and the user is told why.
+            GameStarted = False
+            MessageBox.Show(ex.Message, "New game", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     ''' <summary>
