@@ -405,7 +405,7 @@ Partial Public Class Form1
                 PanelPlayers.Controls(I).Controls(0).Tag = Nothing
                 PanelPlayers.Controls(I).Controls(1).Text = ""
                 PanelPlayers.Controls(I).Controls(1).Tag = Nothing
-                PanelPlayers.Controls(I).Controls(2).Controls.Clear()
+                ClearAndDispose(PanelPlayers.Controls(I).Controls(2))
                 PanelPlayers.Controls(I).Controls(2).Tag = Nothing
                 PanelPlayers.Controls(I).Controls(3).Text = ""
                 PanelPlayers.Controls(I).Controls(4).Text = ""
@@ -437,7 +437,7 @@ Partial Public Class Form1
 
                 AddHandler TemporaryPanel.Click, AddressOf City_Click
 
-                PanelCities.Controls.RemoveAt(I)
+                PanelCities.Controls(I).Dispose()
                 PanelCities.Controls.Add(TemporaryPanel)
                 PanelCities.Controls.SetChildIndex(TemporaryPanel, I)
 
@@ -474,8 +474,8 @@ Partial Public Class Form1
                 CType(PanelHandCards.Controls(I), PictureBox).Refresh()
             Next
 
-            PanelPlayedCards.Controls.Clear()
-            PanelHandCards.Controls.Clear()
+            ClearAndDispose(PanelPlayedCards)
+            ClearAndDispose(PanelHandCards)
             UpdateCities()
             DrawPile.Clear()
             ReDim DiscardPile(-1)

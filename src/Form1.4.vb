@@ -166,7 +166,7 @@ Partial Public Class Form1
                 ' routines called in UpdateGameInfo.
                 If (PlayerOptions(PlayerTurn).Type = Options.PlayerType.Human) Then
                     ' The hand and route panels show this player's own cards.
-                    PanelHandCards.Controls.Clear()
+                    ClearAndDispose(PanelHandCards)
                     For Each card As CardsIndex In PanelPlayers.Controls(PlayerTurn).Controls(1).Tag
                         AddHandPicture(card)
                     Next
@@ -254,7 +254,7 @@ Partial Public Class Form1
         PanelPlayers.Controls(seat).Controls(0).Tag = seat
         PanelPlayers.Controls(seat).Controls(1).Text = "0"
         PanelPlayers.Controls(seat).Controls(1).Tag = New CardsIndex() {}
-        PanelPlayers.Controls(seat).Controls(2).Controls.Clear()
+        ClearAndDispose(PanelPlayers.Controls(seat).Controls(2))
         PanelPlayers.Controls(seat).Controls(2).Tag = New CardsIndex() {}
         PanelPlayers.Controls(seat).Controls(3).Text = "0"
         PanelPlayers.Controls(seat).Controls(4).Text = "20"
@@ -700,7 +700,7 @@ Partial Public Class Form1
         ' Discarding the route is offered only while playing and only when the route holds cards.
         ButtonDiscard.Visible = cards.Length > 0 AndAlso Stage = Form1.TurnStage.Play
 
-        PanelPlayedCards.Controls.Clear()
+        ClearAndDispose(PanelPlayedCards)
         ' An empty route still keeps one card-width of panel, which is where the left selector
         ' goes for the first card.
         PanelPlayedCards.Width = PanelCardSelector1.Width
@@ -751,7 +751,7 @@ Partial Public Class Form1
 
         ' The new panel is put back at child index 2, because every other method reaches the route
         ' through Controls(2).
-        PanelPlayers.Controls(PlayerTurn).Controls.RemoveAt(2)
+        PanelPlayers.Controls(PlayerTurn).Controls(2).Dispose()
         PanelPlayers.Controls(PlayerTurn).Controls.Add(newPanel)
         PanelPlayers.Controls(PlayerTurn).Controls.SetChildIndex(newPanel, 2)
         newPanel.Refresh()

@@ -718,13 +718,13 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Removes the panel from the map and clears every ScorePanels entry pointing at it, so later
-    ''' chips are not added to a closed panel.
+    ''' Disposes the panel, which takes it off the map, and clears every ScorePanels entry pointing
+    ''' at it, so later chips are not added to a closed panel.
     ''' </summary>
     Private Sub CloseScorePanel(ByVal ctrl As Panel)
         If IsNothing(ctrl) Then Exit Sub
 
-        ctrl.Parent.Controls.Remove(ctrl)
+        ctrl.Dispose()
 
         'ScorePanels
         For i As Integer = 0 To ScorePanels.Length - 1
@@ -732,6 +732,16 @@ Partial Public Class Form1
                 ScorePanels(i) = Nothing
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Empties the control as Controls.Clear does, but disposes each child, so the pictures and
+    ''' panels taken off the board give back their window handles.
+    ''' </summary>
+    Private Sub ClearAndDispose(ByVal owner As Control)
+        While owner.Controls.Count > 0
+            owner.Controls(0).Dispose()
+        End While
     End Sub
 
     Private Sub RulesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RulesToolStripMenuItem.Click
