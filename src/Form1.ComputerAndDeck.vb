@@ -22,10 +22,10 @@ Partial Public Class Form1
         Dim HandCards() As CardsIndex
         Dim BoardCards() As CardsIndex
 
-        ' Each player panel keeps its hand array in the Tag of child 1 and its route array in the
-        ' Tag of child 2; the rest of the form uses the same child indexes.
-        HandCards = PanelPlayers.Controls(PlayerTurn).Controls(1).Tag
-        BoardCards = PanelPlayers.Controls(PlayerTurn).Controls(2).Tag
+        ' Each player panel keeps its hand array in the Tag of its Hand child and its route array in
+        ' the Tag of its Cities child; the rest of the form reads them the same way.
+        HandCards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag
+        BoardCards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
 
         If HandCards.Length = 0 Then
 
@@ -290,8 +290,8 @@ Partial Public Class Form1
         Dim CardsBoard() As CardsIndex
         Dim DiscardIndex As Integer
 
-        CardsBoard = PanelPlayers.Controls(PlayerTurn).Controls(2).Tag
-        CardsName = PanelPlayers.Controls(PlayerTurn).Controls(1).Tag
+        CardsBoard = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
+        CardsName = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag
         DiscardIndex = 0
 
         If CardsBoard.Length > 0 Then
@@ -311,16 +311,16 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' For each of the four players with a non-empty value in child 5, subtracts the number in
-    ''' child 4 from it; for example, 17 and 3 leave 14.
+    ''' For each of the four players with a non-empty score, subtracts the number of houses left
+    ''' from it; for example, 17 and 3 leave 14.
     ''' </summary>
     Private Sub AdjustScores()
 
         For I As Integer = 0 To 3
-            If Not PanelPlayers.Controls(I).Controls(5).Text = "" Then
-                PanelPlayers.Controls(I).Controls(5).Text = _
-                    CInt(PanelPlayers.Controls(I).Controls(5).Text) - _
-                    CInt(PanelPlayers.Controls(I).Controls(4).Text)
+            If Not PanelPlayers.Controls(I).Controls(PlayerInfo.Points).Text = "" Then
+                PanelPlayers.Controls(I).Controls(PlayerInfo.Points).Text = _
+                    CInt(PanelPlayers.Controls(I).Controls(PlayerInfo.Points).Text) - _
+                    CInt(PanelPlayers.Controls(I).Controls(PlayerInfo.Houses).Text)
 
             End If
         Next
@@ -396,21 +396,21 @@ Partial Public Class Form1
             PlayerTurn = -1
 
 
-            ' Clears each player panel: child 1 holds the hand count text and hand array, child 2
-            ' holds the route pictures and route array, and child 5 holds the value AdjustScores
-            ' adjusts.
+            ' Clears each player panel: the Hand child holds the hand count text and hand array, the
+            ' Cities child holds the route pictures and route array, and the Points child holds the
+            ' value AdjustScores adjusts.
             For I As Integer = 0 To PanelPlayers.Controls.Count - 1
 
-                PanelPlayers.Controls(I).Controls(0).Text = ""
-                PanelPlayers.Controls(I).Controls(0).Tag = Nothing
-                PanelPlayers.Controls(I).Controls(1).Text = ""
-                PanelPlayers.Controls(I).Controls(1).Tag = Nothing
-                ClearAndDispose(PanelPlayers.Controls(I).Controls(2))
-                PanelPlayers.Controls(I).Controls(2).Tag = Nothing
-                PanelPlayers.Controls(I).Controls(3).Text = ""
-                PanelPlayers.Controls(I).Controls(4).Text = ""
-                PanelPlayers.Controls(I).Controls(5).Text = ""
-                PanelPlayers.Controls(I).Controls(5).Tag = Nothing
+                PanelPlayers.Controls(I).Controls(PlayerInfo.Name).Text = ""
+                PanelPlayers.Controls(I).Controls(PlayerInfo.Name).Tag = Nothing
+                PanelPlayers.Controls(I).Controls(PlayerInfo.Hand).Text = ""
+                PanelPlayers.Controls(I).Controls(PlayerInfo.Hand).Tag = Nothing
+                ClearAndDispose(PanelPlayers.Controls(I).Controls(PlayerInfo.Cities))
+                PanelPlayers.Controls(I).Controls(PlayerInfo.Cities).Tag = Nothing
+                PanelPlayers.Controls(I).Controls(PlayerInfo.Coach).Text = ""
+                PanelPlayers.Controls(I).Controls(PlayerInfo.Houses).Text = ""
+                PanelPlayers.Controls(I).Controls(PlayerInfo.Points).Text = ""
+                PanelPlayers.Controls(I).Controls(PlayerInfo.Points).Tag = Nothing
 
             Next
 
@@ -691,15 +691,15 @@ Partial Public Class Form1
     Private Sub AddCardToHand(ByVal card As CardsIndex)
 
         ' The hand count text must already hold a number for CInt to succeed.
-        PanelPlayers.Controls(PlayerTurn).Controls(1).Text = CInt(PanelPlayers.Controls(PlayerTurn).Controls(1).Text) + 1
-        PanelPlayers.Controls(PlayerTurn).Controls(1).Refresh()
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Text = CInt(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Text) + 1
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Refresh()
 
-        Dim TemporaryCard() As CardsIndex = PanelPlayers.Controls(PlayerTurn).Controls(1).Tag
+        Dim TemporaryCard() As CardsIndex = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag
 
         Dim TemporaryCount As Integer = TemporaryCard.Length
         ReDim Preserve TemporaryCard(TemporaryCount)
         TemporaryCard(TemporaryCount) = card
-        PanelPlayers.Controls(PlayerTurn).Controls(1).Tag = TemporaryCard
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag = TemporaryCard
 
         ButtonBailiff.Visible = False
         CardsDrawn += 1

@@ -119,8 +119,8 @@ Partial Public Class Form1
         Dim Points As Integer = 0
         ' The score label's Tag must already hold an array, even an empty one, because its Length
         ' is read below.
-        Dim ColorChips() As Chip = PanelPlayers.Controls(PlayerTurn).Controls(5).Tag
-        Dim Coaches As Integer = PanelPlayers.Controls(PlayerTurn).Controls(3).Text
+        Dim ColorChips() As Chip = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Points).Tag
+        Dim Coaches As Integer = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text
 
         Select Case Coaches
             Case 3
@@ -140,8 +140,8 @@ Partial Public Class Form1
             Points += ColorChips(x).points
         Next
 
-        PanelPlayers.Controls(PlayerTurn).Controls(5).Text = Points
-        PanelPlayers.Controls(PlayerTurn).Controls(5).Refresh()
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Points).Text = Points
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Points).Refresh()
     End Sub
 
     ''' <summary>
@@ -173,9 +173,9 @@ Partial Public Class Form1
             PanelCities.Controls(city).Tag = CityInfo
             ' The house count drops before the bonus checks, so the end-game check below sees the
             ' new count. For example, placing the last house makes it "0" and triggers that chip.
-            PanelPlayers.Controls(PlayerTurn).Controls(4).Text = CInt(PanelPlayers.Controls(PlayerTurn).Controls(4).Text) - 1
+            PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Houses).Text = CInt(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Houses).Text) - 1
             ' updating the number of houses is too slow - it doesnt refresh so we need to refresh it
-            PanelPlayers.Controls(PlayerTurn).Controls(4).Refresh()
+            PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Houses).Refresh()
 
             ' check for bonus chips
             AddBonusChip(SelectBonusEndGameChip())
@@ -230,7 +230,7 @@ Partial Public Class Form1
         If chipstart = CardsIndex.None Then Return bonus
 
         ' Has this bonus previously been awarded to this player?
-        Dim ScorePoints() As Chip = PanelPlayers.Controls(PlayerTurn).Controls(5).Tag
+        Dim ScorePoints() As Chip = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Points).Tag
         For x As Integer = 0 To ScorePoints.Length - 1
             If ScorePoints(x).type = chiptype Then
                 Return bonus
@@ -284,7 +284,7 @@ Partial Public Class Form1
         bonus.type = ChipsIndex.None
 
         ' Am I the first one to place all my meeples or have I just reached coach level 7 (end game rules) ?
-        If PanelPlayers.Controls(PlayerTurn).Controls(4).Text = "0" OrElse PanelPlayers.Controls(PlayerTurn).Controls(3).Text = "7" Then
+        If PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Houses).Text = "0" OrElse PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text = "7" Then
             Dim ChipIndex As Integer = 0
             For x As Integer = 0 To 4
                 ChipIndex += ChipLegend(x).Length
@@ -316,7 +316,7 @@ Partial Public Class Form1
         bonus.type = ChipsIndex.None
 
         ' Has this bonus previously been awarded to this player?
-        Dim BonusChips() As Chip = PanelPlayers.Controls(PlayerTurn).Controls(5).Tag
+        Dim BonusChips() As Chip = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Points).Tag
         For x As Integer = 0 To BonusChips.Length - 1
             If BonusChips(x).type = ChipsIndex.EachProvince Then Return bonus
         Next
@@ -396,14 +396,14 @@ Partial Public Class Form1
     Private Sub AddBonusChip(ByVal bonus As Chip)
 
         If bonus.type <> ChipsIndex.None Then
-            Dim ScorePoints() As Chip = PanelPlayers.Controls(PlayerTurn).Controls(5).Tag
+            Dim ScorePoints() As Chip = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Points).Tag
             Dim chipindex As Integer = ScorePoints.Length
             ReDim Preserve ScorePoints(chipindex)
             ScorePoints(chipindex) = bonus
             AddBonusChipToScorePanel(PlayerTurn, bonus.imageOffset)
-            PanelPlayers.Controls(PlayerTurn).Controls(5).Tag = ScorePoints
+            PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Points).Tag = ScorePoints
             UpdateChipImages()
-            AddText(PanelPlayers.Controls(PlayerTurn).Controls(0).Text & " received bonus chip: " & bonus.type.ToString & "(" & bonus.points & ")")
+            AddText(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Name).Text & " received bonus chip: " & bonus.type.ToString & "(" & bonus.points & ")")
         End If
     End Sub
 
@@ -562,7 +562,7 @@ Partial Public Class Form1
         ' the meeples are being placed in a southern and northern pattern - no more meeples in a row or column
 
         ' First check to see if we have the correct number of meeples selected
-        Dim MeeplesSelected As Integer = PanelPlayers.Controls(PlayerTurn).Controls(4).Text
+        Dim MeeplesSelected As Integer = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Houses).Text
         Dim Count As Integer = 0
         For i = 0 To CitiesAvailableForSelection.Length - 1
             If CitiesSelectedForPlacing(i) Then
@@ -645,7 +645,7 @@ Partial Public Class Form1
     Private Sub LabelPlayerPoints_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelPlayerPoints1.Click, LabelPlayerPoints2.Click, LabelPlayerPoints3.Click, LabelPlayerPoints4.Click
         ' show score & Victory points
         Dim seat As Integer = CType(sender, Control).Parent.Tag
-        Dim chips() As Chip = PanelPlayers.Controls(seat).Controls(5).Tag
+        Dim chips() As Chip = PanelPlayers.Controls(seat).Controls(PlayerInfo.Points).Tag
 
         ' create new score panel
         Dim PointsPanel As New Panel

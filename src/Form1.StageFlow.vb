@@ -61,7 +61,7 @@ Partial Public Class Form1
             Dim HandCards() As CardsIndex = {}
             ' The player's hand is the CardsIndex array kept in the Tag of the third child of that
             ' player's panel.
-            If PlayerTurn > -1 Then HandCards = PanelPlayers.Controls(PlayerTurn).Controls(2).Tag
+            If PlayerTurn > -1 Then HandCards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
             RefreshMeeple()
 
             ' Each case acts only for Options.PlayerType.Human; other player types fall through
@@ -123,8 +123,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub PlayCardsAutomated()
         'Check all 6 hands cards if they match up and play the first card that matches up. 
-        Dim HandCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(2).Tag, CardsIndex())
-        Dim DisplayCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(1).Tag, CardsIndex())
+        Dim HandCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag, CardsIndex())
+        Dim DisplayCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag, CardsIndex())
         Dim MatchIndex As Integer = 0
         ' An empty hand counts as a left-end match with MatchIndex 0, so the first displayed card
         ' starts the route.
@@ -176,11 +176,11 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ScoreRouteAutomated()
         'Check if you have even place a single card, if so, can't score it, so end the turn. 
-        Dim HandCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(2).Tag, CardsIndex())
-        ' The threshold is the number in the Text of the player's fourth child control, plus one,
+        Dim HandCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag, CardsIndex())
+        ' The threshold is the coach level in the Text of the player's Coach label, plus one,
         ' and that Text must be numeric for CDbl to convert it. For example, with Text "2" a hand
         ' of 3 or more cards is scored, while a hand of 2 goes to DoneScoring.
-        If HandCards.Length >= CInt(CDbl(PanelPlayers.Controls(PlayerTurn).Controls(3).Text) + 1) Then
+        If HandCards.Length >= CInt(CDbl(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text) + 1) Then
             ScoreRoute(HandCards)
         Else
             DoneScoring()

@@ -78,7 +78,7 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' Runs when the turn counter wraps past seat 3. Play restarts at seat 0 unless some seat has
-    ''' Controls(3) at "7" or Controls(4) at "0", which sets -1 and ends the game after the full
+    ''' its coach level at "7" or its houses left at "0", which sets -1 and ends the game after the full
     ''' round.
     ''' </summary>
     Private Sub NextRound()
@@ -89,8 +89,8 @@ Partial Public Class Form1
         ' All four seats are checked, including empty ones. InitializeSeat never runs for an empty
         ' seat, so its labels keep whatever text they already had.
         For num = 0 To 3
-            If (PanelPlayers.Controls(num).Controls(3).Text = "7" OrElse _
-                PanelPlayers.Controls(num).Controls(4).Text = "0") Then
+            If (PanelPlayers.Controls(num).Controls(PlayerInfo.Coach).Text = "7" OrElse _
+                PanelPlayers.Controls(num).Controls(PlayerInfo.Houses).Text = "0") Then
                 m_PlayerTurn = -1
                 Exit For
             End If
@@ -117,7 +117,7 @@ Partial Public Class Form1
             ' Skips seats with no player. For example, with seats 0 and 2 filled, moving from 0 to
             ' 1 finds an empty Tag and goes on to 2. Moving from 2 gives 3, then 4, which wraps to
             ' 0. The loop stops once NextRound returns -1.
-            While (m_PlayerTurn > -1 AndAlso IsNothing(PanelPlayers.Controls(m_PlayerTurn).Controls(0).Tag))
+            While (m_PlayerTurn > -1 AndAlso IsNothing(PanelPlayers.Controls(m_PlayerTurn).Controls(PlayerInfo.Name).Tag))
                 m_PlayerTurn += 1
                 If (m_PlayerTurn > 3) Then Call NextRound()
             End While
@@ -152,13 +152,13 @@ Partial Public Class Form1
             If (PlayerTurn <> -1) Then
                 ' Builds a possessive from the player's name. A name already ending in 's or s' is
                 ' used as is, "Boss" becomes "Boss' turn" and "Red" becomes "Red's turn".
-                If (PanelPlayers.Controls(PlayerTurn).Controls(0).Text.ToLower.EndsWith("'s") OrElse _
-                    PanelPlayers.Controls(PlayerTurn).Controls(0).Text.ToLower.EndsWith("s'")) Then
-                    LabelTurnName.Text = PanelPlayers.Controls(PlayerTurn).Controls(0).Text & " turn"
-                ElseIf (PanelPlayers.Controls(PlayerTurn).Controls(0).Text.ToLower.EndsWith("s")) Then
-                    LabelTurnName.Text = PanelPlayers.Controls(PlayerTurn).Controls(0).Text & "' turn"
+                If (PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Name).Text.ToLower.EndsWith("'s") OrElse _
+                    PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Name).Text.ToLower.EndsWith("s'")) Then
+                    LabelTurnName.Text = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Name).Text & " turn"
+                ElseIf (PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Name).Text.ToLower.EndsWith("s")) Then
+                    LabelTurnName.Text = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Name).Text & "' turn"
                 Else
-                    LabelTurnName.Text = PanelPlayers.Controls(PlayerTurn).Controls(0).Text & "'s turn"
+                    LabelTurnName.Text = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Name).Text & "'s turn"
                 End If
                 LabelTurnName.Refresh()
 
@@ -167,7 +167,7 @@ Partial Public Class Form1
                 If (PlayerOptions(PlayerTurn).Type = Options.PlayerType.Human) Then
                     ' The hand and route panels show this player's own cards.
                     ClearAndDispose(PanelHandCards)
-                    For Each card As CardsIndex In PanelPlayers.Controls(PlayerTurn).Controls(1).Tag
+                    For Each card As CardsIndex In PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag
                         AddHandPicture(card)
                     Next
                     Call UpdatePlayedCards()
@@ -177,7 +177,7 @@ Partial Public Class Form1
                     Call SelectAssistance(AssistanceType.Postmaster)
                     ' The assistance buttons at indices 1 and 2 are shown only when the player
                     ' holds at least one card.
-                    If CInt(PanelPlayers.Controls(PlayerTurn).Controls(1).Text) > 0 Then
+                    If CInt(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Text) > 0 Then
                         PanelAssistanceButtons.Controls(2).Visible = True
                         PanelAssistanceButtons.Controls(1).Visible = True
                     End If
@@ -216,7 +216,7 @@ Partial Public Class Form1
         ' not claimed it. Random players draw only from these seats.
         Dim tmpSeats() As Integer = {}
         For num2 = 0 To PanelPlayers.Controls.Count - 1
-            If IsNothing(PanelPlayers.Controls(num2).Controls(0).Tag) Then
+            If IsNothing(PanelPlayers.Controls(num2).Controls(PlayerInfo.Name).Tag) Then
                 Dim tmp As Integer = tmpSeats.Length
                 ReDim Preserve tmpSeats(tmp)
                 tmpSeats(tmp) = num2
@@ -245,21 +245,21 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' Resets one seat's panel. The Tag on the name label marks the seat as occupied. The hand
-    ''' label counts cards in "0" and keeps the card array in its Tag. Controls(2) holds the played
-    ''' route array. Controls(3), Controls(4) and Controls(5) get the starting values "0", "20" and
-    ''' "0", and Controls(5) gets an empty Chip array.
+    ''' label counts cards in "0" and keeps the card array in its Tag. The Cities child holds the played
+    ''' route array. The Coach, Houses and Points labels get the starting values "0", "20" and
+    ''' "0", and the Points label gets an empty Chip array.
     ''' </summary>
     Private Sub InitializeSeat(ByVal seat As Integer, ByVal playerName As String)
-        PanelPlayers.Controls(seat).Controls(0).Text = playerName
-        PanelPlayers.Controls(seat).Controls(0).Tag = seat
-        PanelPlayers.Controls(seat).Controls(1).Text = "0"
-        PanelPlayers.Controls(seat).Controls(1).Tag = New CardsIndex() {}
-        ClearAndDispose(PanelPlayers.Controls(seat).Controls(2))
-        PanelPlayers.Controls(seat).Controls(2).Tag = New CardsIndex() {}
-        PanelPlayers.Controls(seat).Controls(3).Text = "0"
-        PanelPlayers.Controls(seat).Controls(4).Text = "20"
-        PanelPlayers.Controls(seat).Controls(5).Text = "0"
-        PanelPlayers.Controls(seat).Controls(5).Tag = New Chip() {}
+        PanelPlayers.Controls(seat).Controls(PlayerInfo.Name).Text = playerName
+        PanelPlayers.Controls(seat).Controls(PlayerInfo.Name).Tag = seat
+        PanelPlayers.Controls(seat).Controls(PlayerInfo.Hand).Text = "0"
+        PanelPlayers.Controls(seat).Controls(PlayerInfo.Hand).Tag = New CardsIndex() {}
+        ClearAndDispose(PanelPlayers.Controls(seat).Controls(PlayerInfo.Cities))
+        PanelPlayers.Controls(seat).Controls(PlayerInfo.Cities).Tag = New CardsIndex() {}
+        PanelPlayers.Controls(seat).Controls(PlayerInfo.Coach).Text = "0"
+        PanelPlayers.Controls(seat).Controls(PlayerInfo.Houses).Text = "20"
+        PanelPlayers.Controls(seat).Controls(PlayerInfo.Points).Text = "0"
+        PanelPlayers.Controls(seat).Controls(PlayerInfo.Points).Tag = New Chip() {}
         PanelPlayers.Controls(seat).Refresh()
     End Sub
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, _
@@ -346,8 +346,8 @@ Partial Public Class Form1
         Dim cards As CardsIndex()
         Dim playedCards As CardsIndex() = New CardsIndex() {}
 
-        ' The hand limit used here is at least 3 and always one more than the Controls(3) value.
-        ' For example, Controls(3) at 5 gives a limit of 6.
+        ' The hand limit used here is at least 3 and always one more than the coach level.
+        ' For example, coach level 5 gives a limit of 6.
         maxHand = 3
         nonePlayed = 0
         hand = 0
@@ -357,16 +357,16 @@ Partial Public Class Form1
         ' coming play had already been made.
         If CardsPlayed = 0 Then nonePlayed = 1
         If (PlayerTurn > -1) Then
-            playedCards = PanelPlayers.Controls(PlayerTurn).Controls(2).Tag
-            hand = PanelPlayers.Controls(PlayerTurn).Controls(3).Text
-            cards = PanelPlayers.Controls(PlayerTurn).Controls(1).Tag
+            playedCards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
+            hand = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text
+            cards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag
         End If
         If (hand >= maxHand) Then maxHand = hand + 1
 
 
         ' Wainright is offered only while no assistance is used. The counted route length L must
         ' be at least 3, at least limit minus 2 and below the limit, and the limit must be at most
-        ' 7. For example, Controls(3) at 3 gives a limit of 4, and 2 played cards with none yet
+        ' 7. For example, coach level 3 gives a limit of 4, and 2 played cards with none yet
         ' this turn give L = 3, so the button shows.
         ButtonWainwright.Visible = Not (AssistanceUsed) AndAlso (playedCards.Length + nonePlayed >= maxHand - 2) AndAlso _
             playedCards.Length + nonePlayed < maxHand AndAlso (playedCards.Length + nonePlayed >= 3) AndAlso _
@@ -538,7 +538,7 @@ Partial Public Class Form1
 
         Select Case Stage
             Case Form1.TurnStage.Play
-                cards = PanelPlayers.Controls(PlayerTurn).Controls(2).Tag
+                cards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
 
                 ' A card already in the route offers no side. A new card offers the left selector
                 ' if it links to the first route card, and the right selector if it links to the
@@ -597,10 +597,10 @@ Partial Public Class Form1
 
         If card = CardsIndex.None Then Exit Sub
 
-        PanelPlayers.Controls(PlayerTurn).Controls(1).Text = _
-            CInt(PanelPlayers.Controls(PlayerTurn).Controls(1).Text) - 1
-        PanelPlayers.Controls(PlayerTurn).Controls(1).Refresh()
-        cards = PanelPlayers.Controls(PlayerTurn).Controls(1).Tag
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Text = _
+            CInt(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Text) - 1
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Refresh()
+        cards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag
 
         pos = -1
         For num = 0 To cards.Length - 1
@@ -617,7 +617,7 @@ Partial Public Class Form1
         Next
 
         ReDim Preserve cards(cards.Length - 2)
-        PanelPlayers.Controls(PlayerTurn).Controls(1).Tag = cards
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag = cards
 
         If (PlayerTurn > -1 AndAlso PlayerOptions(PlayerTurn).Type = Options.PlayerType.Human) Then
             For num = 0 To PanelHandCards.Controls.Count - 1
@@ -645,7 +645,7 @@ Partial Public Class Form1
 
         RemoveCardFromHand(card)
 
-        tmp = PanelPlayers.Controls(PlayerTurn).Controls(2).Tag
+        tmp = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
         num = tmp.Length
         ReDim Preserve tmp(num)
 
@@ -659,7 +659,7 @@ Partial Public Class Form1
                 tmp(num) = card
         End Select
 
-        PanelPlayers.Controls(PlayerTurn).Controls(2).Tag = tmp
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag = tmp
 
         PanelCardSelector1.Visible = False
         PanelCardSelector2.Visible = False
@@ -695,7 +695,7 @@ Partial Public Class Form1
         If Me.PlayerTurn = -1 Then Exit Sub
         If PlayerOptions(PlayerTurn).Type = Options.PlayerType.Computer Then Exit Sub
 
-        cards = PanelPlayers.Controls(PlayerTurn).Controls(2).Tag
+        cards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
 
         ' Discarding the route is offered only while playing and only when the route holds cards.
         ButtonDiscard.Visible = cards.Length > 0 AndAlso Stage = Form1.TurnStage.Play
@@ -729,13 +729,13 @@ Partial Public Class Form1
 
         If (PlayerTurn = -1) Then Exit Sub
 
-        cards = PanelPlayers.Controls(PlayerTurn).Controls(2).Tag
+        cards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
 
         newPanel = New Panel
         newPanel.BackColor = Color.Transparent
         newPanel.AutoSize = False
-        newPanel.Location = PanelPlayers.Controls(PlayerTurn).Controls(2).Location
-        newPanel.Size = PanelPlayers.Controls(PlayerTurn).Controls(2).Size
+        newPanel.Location = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Location
+        newPanel.Size = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Size
         newPanel.Tag = cards
 
         For n As Integer = 0 To cards.Length - 1
@@ -750,8 +750,8 @@ Partial Public Class Form1
         Next
 
         ' The new panel is put back at child index 2, because every other method reaches the route
-        ' through Controls(2).
-        PanelPlayers.Controls(PlayerTurn).Controls(2).Dispose()
+        ' through Controls(PlayerInfo.Cities).
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Dispose()
         PanelPlayers.Controls(PlayerTurn).Controls.Add(newPanel)
         PanelPlayers.Controls(PlayerTurn).Controls.SetChildIndex(newPanel, 2)
         newPanel.Refresh()
@@ -761,11 +761,11 @@ Partial Public Class Form1
     ''' route, the city list and the hand cards, the last to clear the marker dots.
     ''' </summary>
     Private Sub DiscardPlayedCards()
-        For Each tmp As CardsIndex In PanelPlayers.Controls(PlayerTurn).Controls(2).Tag
+        For Each tmp As CardsIndex In PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
             Call DiscardCard(tmp)
         Next
 
-        PanelPlayers.Controls(PlayerTurn).Controls(2).Tag = New CardsIndex() {}
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag = New CardsIndex() {}
         Call UpdatePlayedCards()
         Call UpdateCities()
 
@@ -842,17 +842,17 @@ Partial Public Class Form1
                                   Handles ButtonScore.Click
 
         Call HideButtons()
-        Dim route() As CardsIndex = PanelPlayers.Controls(PlayerTurn).Controls(2).Tag
+        Dim route() As CardsIndex = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
         Call ScoreRoute(route)
     End Sub
     ''' <summary>
-    ''' Scores the current player's route. It updates the Controls(3) value, handles each route
+    ''' Scores the current player's route. It updates the coach level, handles each route
     ''' city, awards length and end-game chips and then discards the route. Finally Stage moves one
     ''' step on.
     ''' </summary>
     Private Sub ScoreRoute(ByVal route() As CardsIndex)
-        Dim hand As Integer = PanelPlayers.Controls(PlayerTurn).Controls(3).Text
-        Dim cities() As CardsIndex = PanelPlayers.Controls(PlayerTurn).Controls(2).Tag
+        Dim hand As Integer = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text
+        Dim cities() As CardsIndex = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
         Dim assistanceBonus As Integer = 0
 
         ' Wainright adds 2 to the route length for this check only. A value of 0 jumps straight to
@@ -874,11 +874,11 @@ Partial Public Class Form1
         AddBonusChip(SelectBonusLengthChip(route.Length))
         AddBonusChip(SelectBonusEndGameChip())
         ' The change is logged only when the value actually changed.
-        If CInt(PanelPlayers.Controls(PlayerTurn).Controls(3).Text) <> hand Then
-            AddText(PanelPlayers.Controls(PlayerTurn).Controls(0).Text & " received coach: " & hand)
+        If CInt(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text) <> hand Then
+            AddText(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Name).Text & " received coach: " & hand)
         End If
-        PanelPlayers.Controls(PlayerTurn).Controls(3).Text = hand
-        PanelPlayers.Controls(PlayerTurn).Controls(3).Refresh()
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text = hand
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Refresh()
 
         Call DiscardPlayedCards()
         Call UpdateScore()
