@@ -62,7 +62,7 @@ Partial Public Class Form1
                         Weights(I) -= 4
                     ElseIf CardsLink(PanelDisplayCards.Controls(I).Tag, HandCards(J)) Then
                         CardSelect = PanelDisplayCards.Controls(I).Tag
-                        If CardSelect >= 7 AndAlso CardSelect <= 14 Then
+                        If CardSelect >= CardsIndex.GreyAugsburg AndAlso CardSelect <= CardsIndex.GreyWursburg Then
                             Weights(I) += 1
                         Else
                             Weights(I) += 2
@@ -78,7 +78,7 @@ Partial Public Class Form1
                         Weights(I) -= 4
                     ElseIf CardsLink(PanelDisplayCards.Controls(I).Tag, BoardCards(J)) Then
                         CardSelect = PanelDisplayCards.Controls(I).Tag
-                        If CardSelect >= 7 AndAlso CardSelect <= 14 Then
+                        If CardSelect >= CardsIndex.GreyAugsburg AndAlso CardSelect <= CardsIndex.GreyWursburg Then
                             Weights(I) += 1
                         Else
                             Weights(I) += 2
@@ -414,12 +414,12 @@ Partial Public Class Form1
 
             Next
 
-            ' Replaces each city control, from BlueBasel up to value 21, with a disabled,
+            ' Replaces each city control, from BlueBasel up to RedSalzburg, with a disabled,
             ' transparent panel of the same bounds whose Tag is a City record with an empty
             ' players array. SetChildIndex puts it back at the same position, so
             ' PanelCities.Controls(I) stays matched to card value I, which SelectCardAutomated
             ' relies on.
-            For I As CardsIndex = CardsIndex.BlueBasel To CType(21, CardsIndex)
+            For I As CardsIndex = CardsIndex.BlueBasel To CardsIndex.RedSalzburg
 
                 Dim TemporaryPanel As New Panel
                 TemporaryPanel.Location = PanelCities.Controls(I).Location

@@ -286,16 +286,16 @@ Partial Public Class Form1
         ' Am I the first one to place all my meeples or have I just reached coach level 7 (end game rules) ?
         If PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Houses).Text = "0" OrElse PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text = "7" Then
             Dim ChipIndex As Integer = 0
-            For x As Integer = 0 To 4
+            For x As Integer = 0 To ChipsIndex.EndGame - 1
                 ChipIndex += ChipLegend(x).Length
             Next
 
-            For i = 0 To ChipLegend(5).Length - 1
-                If ChipLegend(5)(i) > -1 Then
-                    bonus.points = ChipLegend(5)(i)
+            For i = 0 To ChipLegend(ChipsIndex.EndGame).Length - 1
+                If ChipLegend(ChipsIndex.EndGame)(i) > -1 Then
+                    bonus.points = ChipLegend(ChipsIndex.EndGame)(i)
                     bonus.type = ChipsIndex.EndGame
                     bonus.imageOffset = ChipIndex
-                    ChipLegend(5)(i) = -1
+                    ChipLegend(ChipsIndex.EndGame)(i) = -1
                     Exit For
                 End If
 

@@ -171,15 +171,15 @@ Partial Public Class Form1
                         AddHandPicture(card)
                     Next
                     Call UpdatePlayedCards()
-                    PanelAssistanceButtons.Controls(0).Visible = True
+                    PanelAssistanceButtons.Controls(AssistanceType.Postmaster).Visible = True
                     ' Postmaster is selected by default, so a human who never picks an assistance
                     ' still draws under the Postmaster rule.
                     Call SelectAssistance(AssistanceType.Postmaster)
-                    ' The assistance buttons at indices 1 and 2 are shown only when the player
+                    ' The Bailiff and Coachman buttons are shown only when the player
                     ' holds at least one card.
                     If CInt(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Text) > 0 Then
-                        PanelAssistanceButtons.Controls(2).Visible = True
-                        PanelAssistanceButtons.Controls(1).Visible = True
+                        PanelAssistanceButtons.Controls(AssistanceType.Coachman).Visible = True
+                        PanelAssistanceButtons.Controls(AssistanceType.Bailiff).Visible = True
                     End If
                 End If
             End If
@@ -304,7 +304,7 @@ Partial Public Class Form1
 
         ' The enum is cast to the button index from 0 to 3. This relies on AssistanceType values
         ' matching the order of the controls in PanelAssistanceButtons.
-        For actionType = AssistanceType.Postmaster To CType(3, AssistanceType)
+        For actionType = AssistanceType.Postmaster To AssistanceType.Wainright
             PanelAssistanceButtons.Controls(actionType).BackColor = Color.Transparent
             If PanelAssistanceButtons.Controls(actionType).Tag = type Then
                 PanelAssistanceButtons.Controls(actionType).BackColor = Color.LimeGreen
@@ -331,7 +331,7 @@ Partial Public Class Form1
         AssistanceUsed = True
 
         Dim actionType As AssistanceType
-        For actionType = AssistanceType.Postmaster To CType(3, AssistanceType)
+        For actionType = AssistanceType.Postmaster To AssistanceType.Wainright
             PanelAssistanceButtons.Controls(actionType).Visible = False
         Next
     End Sub
