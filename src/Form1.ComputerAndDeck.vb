@@ -15,7 +15,7 @@ Partial Public Class Form1
         Dim BestIndex As Integer
         Dim Weights() As Integer
 
-        Dim HandCity As City
+        Dim CityInfo As City
 
         Dim CoachmanPossible As Boolean
 
@@ -90,10 +90,10 @@ Partial Public Class Form1
                 ' City panels carry a City record whose index matches a card value; each house the
                 ' current player already has on the display card's city lowers its weight by 1.
                 For J As Integer = 0 To PanelCities.Controls.Count - 1
-                    HandCity = PanelCities.Controls(J).Tag
-                    If HandCity.index = PanelDisplayCards.Controls(I).Tag Then
-                        For K As Integer = 0 To HandCity.players.Length - 1
-                            If HandCity.players(K) = PlayerTurn Then
+                    CityInfo = PanelCities.Controls(J).Tag
+                    If CityInfo.index = PanelDisplayCards.Controls(I).Tag Then
+                        For K As Integer = 0 To CityInfo.players.Length - 1
+                            If CityInfo.players(K) = PlayerTurn Then
                                 Weights(I) -= 1
                             End If
                         Next
@@ -185,19 +185,19 @@ Partial Public Class Form1
 
         If Not ButtonDonePlacing.Enabled Then
 
-            Dim TemporaryCollection(8)() As CardsIndex
+            Dim CityGroups(8)() As CardsIndex
             Dim Count As Integer
             Dim CitiesNumber As Integer
 
-            TemporaryCollection(0) = New CardsIndex() {}
-            TemporaryCollection(1) = New CardsIndex() {}
-            TemporaryCollection(2) = New CardsIndex() {}
-            TemporaryCollection(3) = New CardsIndex() {}
-            TemporaryCollection(4) = New CardsIndex() {}
-            TemporaryCollection(5) = New CardsIndex() {}
-            TemporaryCollection(6) = New CardsIndex() {}
-            TemporaryCollection(7) = New CardsIndex() {}
-            TemporaryCollection(8) = New CardsIndex() {}
+            CityGroups(0) = New CardsIndex() {}
+            CityGroups(1) = New CardsIndex() {}
+            CityGroups(2) = New CardsIndex() {}
+            CityGroups(3) = New CardsIndex() {}
+            CityGroups(4) = New CardsIndex() {}
+            CityGroups(5) = New CardsIndex() {}
+            CityGroups(6) = New CardsIndex() {}
+            CityGroups(7) = New CardsIndex() {}
+            CityGroups(8) = New CardsIndex() {}
 
             For I As Integer = 0 To CitiesAvailableForSelection.Length - 1
                 If CitiesSelectedForPlacing(I) Then
@@ -229,9 +229,9 @@ Partial Public Class Form1
                     End Select
 
                     ' Appends the city to its group by growing that group one slot.
-                    CitiesNumber = TemporaryCollection(Count).Length
-                    ReDim Preserve TemporaryCollection(Count)(CitiesNumber)
-                    TemporaryCollection(Count)(CitiesNumber) = CitiesAvailableForSelection(I)
+                    CitiesNumber = CityGroups(Count).Length
+                    ReDim Preserve CityGroups(Count)(CitiesNumber)
+                    CityGroups(Count)(CitiesNumber) = CitiesAvailableForSelection(I)
 
                     ' Deselects now; the chosen cities are selected again below.
                     CitySelection(CitiesAvailableForSelection(I), False)
@@ -247,9 +247,9 @@ Partial Public Class Form1
             CitiesNumber = 0
             Count = 0
 
-            For I As Integer = 0 To TemporaryCollection.Length - 1
-                If TemporaryCollection(I).Length > 0 Then CitiesNumber += 1
-                If TemporaryCollection(I).Length > Count Then Count = TemporaryCollection(I).Length
+            For I As Integer = 0 To CityGroups.Length - 1
+                If CityGroups(I).Length > 0 Then CitiesNumber += 1
+                If CityGroups(I).Length > Count Then Count = CityGroups(I).Length
             Next
 
             'highest number will be either max for which there are cities
@@ -257,16 +257,16 @@ Partial Public Class Form1
             'the highest number of cities in any collection, then it must 
             'be 1
             'thus, select only those cities 
-            For I As Integer = 0 To TemporaryCollection.Length - 1
+            For I As Integer = 0 To CityGroups.Length - 1
                 ' If Count > CitiesNumber, every city in each group of size Count is reselected;
                 ' with sizes 2 and 3 that gives the three cities of group 3. Otherwise Exit For
                 ' keeps only the first city of each non-empty group; with sizes 1, 1 and 2 (Count
                 ' 2 <= 3), three cities are selected, one per group.
-                For J As Integer = 0 To TemporaryCollection(I).Length - 1
-                    If Count > CitiesNumber AndAlso TemporaryCollection(I).Length = Count Then
-                        CitySelection(TemporaryCollection(I)(J), True)
+                For J As Integer = 0 To CityGroups(I).Length - 1
+                    If Count > CitiesNumber AndAlso CityGroups(I).Length = Count Then
+                        CitySelection(CityGroups(I)(J), True)
                     ElseIf Count <= CitiesNumber Then
-                        CitySelection(TemporaryCollection(I)(J), True)
+                        CitySelection(CityGroups(I)(J), True)
                     End If
                     If Count <= CitiesNumber Then Exit For
                 Next
@@ -286,19 +286,19 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub DiscardCardAutomated()
 
-        Dim CardsName() As CardsIndex
+        Dim HandCards() As CardsIndex
         Dim CardsBoard() As CardsIndex
         Dim DiscardIndex As Integer
 
         CardsBoard = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
-        CardsName = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag
+        HandCards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag
         DiscardIndex = 0
 
         If CardsBoard.Length > 0 Then
 
-            For I = 0 To CardsName.Length - 1
-                If Not CardsLink(CardsName(I), CardsBoard(0)) AndAlso _
-                Not CardsLink(CardsName(I), CardsBoard(CardsBoard.Length - 1)) Then
+            For I = 0 To HandCards.Length - 1
+                If Not CardsLink(HandCards(I), CardsBoard(0)) AndAlso _
+                Not CardsLink(HandCards(I), CardsBoard(CardsBoard.Length - 1)) Then
                     DiscardIndex = I
                     Exit For
                 End If
@@ -306,7 +306,7 @@ Partial Public Class Form1
 
         End If
 
-        DiscardHandCard(CardsName(DiscardIndex))
+        DiscardHandCard(HandCards(DiscardIndex))
 
     End Sub
 
@@ -386,7 +386,7 @@ Partial Public Class Form1
 
             FinalScoringCalculated = False
 
-            TextBox1.Text = ""
+            LabelLog.Text = ""
 
             PanelDisplayCards.Enabled = False
             PanelDeck.Enabled = False
@@ -694,12 +694,12 @@ Partial Public Class Form1
         PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Text = CInt(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Text) + 1
         PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Refresh()
 
-        Dim TemporaryCard() As CardsIndex = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag
+        Dim HandCards() As CardsIndex = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag
 
-        Dim TemporaryCount As Integer = TemporaryCard.Length
-        ReDim Preserve TemporaryCard(TemporaryCount)
-        TemporaryCard(TemporaryCount) = card
-        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag = TemporaryCard
+        Dim TemporaryCount As Integer = HandCards.Length
+        ReDim Preserve HandCards(TemporaryCount)
+        HandCards(TemporaryCount) = card
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag = HandCards
 
         ButtonBailiff.Visible = False
         CardsDrawn += 1

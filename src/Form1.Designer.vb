@@ -107,7 +107,7 @@ Partial Class Form1
         Me.RulesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ImageListCitieNames = New System.Windows.Forms.ImageList(Me.components)
-        Me.TextBox1 = New System.Windows.Forms.Label
+        Me.LabelLog = New System.Windows.Forms.Label
         Me.TextScroller = New System.Windows.Forms.Label
         Me.PanelText = New System.Windows.Forms.Panel
         Me.PanelBottomLeft = New System.Windows.Forms.Panel
@@ -1294,14 +1294,14 @@ Partial Class Form1
         Me.ImageListCitieNames.Images.SetKeyName(20, "red-pilsen.jpg")
         Me.ImageListCitieNames.Images.SetKeyName(21, "red-salzburg.jpg")
         '
-        'TextBox1
+        'LabelLog
         '
-        Me.TextBox1.AutoSize = True
-        Me.TextBox1.BackColor = System.Drawing.Color.Transparent
-        Me.TextBox1.Location = New System.Drawing.Point(7, 5)
-        Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(0, 13)
-        Me.TextBox1.TabIndex = 38
+        Me.LabelLog.AutoSize = True
+        Me.LabelLog.BackColor = System.Drawing.Color.Transparent
+        Me.LabelLog.Location = New System.Drawing.Point(7, 5)
+        Me.LabelLog.Name = "LabelLog"
+        Me.LabelLog.Size = New System.Drawing.Size(0, 13)
+        Me.LabelLog.TabIndex = 38
         '
         'TextScroller
         '
@@ -1317,7 +1317,7 @@ Partial Class Form1
         Me.PanelText.BackColor = System.Drawing.Color.Gainsboro
         Me.PanelText.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PanelText.Controls.Add(Me.TextScroller)
-        Me.PanelText.Controls.Add(Me.TextBox1)
+        Me.PanelText.Controls.Add(Me.LabelLog)
         Me.PanelText.Dock = System.Windows.Forms.DockStyle.Right
         Me.PanelText.Location = New System.Drawing.Point(670, 0)
         Me.PanelText.Name = "PanelText"

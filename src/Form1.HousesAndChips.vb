@@ -413,12 +413,12 @@ Partial Public Class Form1
     ''' to TextScroller keeps the newest text in view.
     ''' </summary>
     Private Sub AddText(ByVal msg As String)
-        If TextBox1.Text.Length > 0 Then
-            TextBox1.Text &= ControlChars.NewLine
+        If LabelLog.Text.Length > 0 Then
+            LabelLog.Text &= ControlChars.NewLine
         End If
-        TextBox1.Text &= msg
+        LabelLog.Text &= msg
         PanelText.ScrollControlIntoView(TextScroller)
-        TextBox1.Refresh()
+        LabelLog.Refresh()
     End Sub
 
     Private Sub ButtonEndTurn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEndTurn.Click
@@ -562,7 +562,7 @@ Partial Public Class Form1
         ' the meeples are being placed in a southern and northern pattern - no more meeples in a row or column
 
         ' First check to see if we have the correct number of meeples selected
-        Dim MeeplesSelected As Integer = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Houses).Text
+        Dim HousesLeft As Integer = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Houses).Text
         Dim Count As Integer = 0
         For i = 0 To CitiesAvailableForSelection.Length - 1
             If CitiesSelectedForPlacing(i) Then
@@ -615,7 +615,7 @@ Partial Public Class Form1
         Next
 
         ' Enable button if the meeple being placed are all in a column, are not all in a row and the player has the correct number of meeples
-        ButtonDonePlacing.Enabled = If(Count > MeeplesSelected OrElse (Not ColumnEqual AndAlso Not Row), False, True)
+        ButtonDonePlacing.Enabled = If(Count > HousesLeft OrElse (Not ColumnEqual AndAlso Not Row), False, True)
     End Sub
 
     Private Sub ButtonDonePlacing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDonePlacing.Click
@@ -691,10 +691,10 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' The chip argument is an image offset into ImageListChips. Pictures are laid out three per
+    ''' The imageOffset argument is an index into ImageListChips. Pictures are laid out three per
     ''' row at three-quarter size. For example, the fifth chip (count 4) goes to column 1, row 1.
     ''' </summary>
-    Private Sub AddBonusChipToScorePanel(ByVal seat As Integer, ByVal chip As ChipsIndex)
+    Private Sub AddBonusChipToScorePanel(ByVal seat As Integer, ByVal imageOffset As Integer)
         If IsNothing(ScorePanels(seat)) Then Exit Sub
 
         Dim chipimage As New PictureBox
@@ -703,7 +703,7 @@ Partial Public Class Form1
             .Size = New Size(ImageListChips.ImageSize.Width * 0.75, ImageListChips.ImageSize.Height * 0.75)
             .Location = New Point((chipcount Mod 3) * chipimage.Width, chipimage.Height * Int(chipcount / 3))
         End With
-        chipimage.Image = ImageListChips.Images(chip)
+        chipimage.Image = ImageListChips.Images(imageOffset)
         chipimage.Refresh()
         chipimage.SizeMode = PictureBoxSizeMode.StretchImage
         ScorePanels(seat).Controls(0).Controls.Add(chipimage)

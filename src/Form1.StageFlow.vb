@@ -57,11 +57,11 @@ Partial Public Class Form1
             ButtonEndTurn.Visible = False
             ButtonDonePlacing.Visible = False
             ' An empty default keeps the Length check in Play valid when PlayerTurn is -1 and no
-            ' hand is read.
-            Dim HandCards() As CardsIndex = {}
-            ' The player's hand is the CardsIndex array kept in the Tag of the third child of that
+            ' route is read.
+            Dim RouteCards() As CardsIndex = {}
+            ' The player's route is the CardsIndex array kept in the Tag of the Cities child of that
             ' player's panel.
-            If PlayerTurn > -1 Then HandCards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
+            If PlayerTurn > -1 Then RouteCards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
             RefreshMeeple()
 
             ' Each case acts only for Options.PlayerType.Human; other player types fall through
@@ -82,8 +82,8 @@ Partial Public Class Form1
                     Select Case PlayerOptions(PlayerTurn).Type
                         Case Options.PlayerType.Human
                             PanelHandCards.Enabled = True
-                            ' Discard is offered only when the hand holds at least one card.
-                            ButtonDiscard.Visible = (HandCards.Length > 0)
+                            ' Discard is offered only when the route holds at least one card.
+                            ButtonDiscard.Visible = (RouteCards.Length > 0)
                     End Select
                 Case TurnStage.Score
                     'Score the current route and/or end the turn
@@ -117,40 +117,40 @@ Partial Public Class Form1
 
 #Region "---- Ulities ----"
     ''' <summary>
-    ''' Plays one card from the current player's displayed cards (Tag of child 1) onto the hand (Tag
-    ''' of child 2) through PlayCard, choosing the Left or Right selector by which end of the hand
-    ''' the card links to.
+    ''' Plays one card from the current player's hand (Tag of the Hand child) onto the route (Tag
+    ''' of the Cities child) through PlayCard, choosing the Left or Right selector by which end of
+    ''' the route the card links to.
     ''' </summary>
     Private Sub PlayCardsAutomated()
         'Check all 6 hands cards if they match up and play the first card that matches up. 
-        Dim HandCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag, CardsIndex())
-        Dim DisplayCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag, CardsIndex())
+        Dim RouteCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag, CardsIndex())
+        Dim HandCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag, CardsIndex())
         Dim MatchIndex As Integer = 0
-        ' An empty hand counts as a left-end match with MatchIndex 0, so the first displayed card
+        ' An empty route counts as a left-end match with MatchIndex 0, so the first hand card
         ' starts the route.
-        Dim PlayCardLeft As Boolean = (HandCards.Length = 0)
+        Dim PlayCardLeft As Boolean = (RouteCards.Length = 0)
         Dim PlayCardRight As Boolean = False
-        If HandCards.Length > 0 Then
-            For X = 0 To DisplayCards.Length - 1
-                Dim AlreadyInHand As Boolean = False
-                For H = 0 To DisplayCards.Length - 1
-                    For A = 0 To HandCards.Length - 1
-                        If HandCards(A) = DisplayCards(X) Then AlreadyInHand = True
+        If RouteCards.Length > 0 Then
+            For X = 0 To HandCards.Length - 1
+                Dim AlreadyInRoute As Boolean = False
+                For H = 0 To HandCards.Length - 1
+                    For A = 0 To RouteCards.Length - 1
+                        If RouteCards(A) = HandCards(X) Then AlreadyInRoute = True
                     Next A
                 Next H
-                If AlreadyInHand = False Then
-                    ' The left end is HandCards(0) and is tried before the right end, so a card
-                    ' that links to both ends goes on the left. For example, with hand [A, B, C]
-                    ' and a display card that links only to C, the left test fails, the right test
+                If AlreadyInRoute = False Then
+                    ' The left end is RouteCards(0) and is tried before the right end, so a card
+                    ' that links to both ends goes on the left. For example, with route [A, B, C]
+                    ' and a hand card that links only to C, the left test fails, the right test
                     ' passes, and the card is played with Selector.Right.
-                    If CardsLink(DisplayCards(X), HandCards(0)) Then
+                    If CardsLink(HandCards(X), RouteCards(0)) Then
                         PlayCardLeft = True
                         MatchIndex = X
-                        ' The first displayed card that matches either end wins and later cards
+                        ' The first hand card that matches either end wins and later cards
                         ' are not examined.
                         Exit For
                     End If
-                    If CardsLink(DisplayCards(X), HandCards(HandCards.Length - 1)) Then
+                    If CardsLink(HandCards(X), RouteCards(RouteCards.Length - 1)) Then
                         PlayCardRight = True
                         MatchIndex = X
                         Exit For
@@ -159,29 +159,29 @@ Partial Public Class Form1
             Next X
         End If
         If PlayCardLeft Then
-            PlayCard(DisplayCards(MatchIndex), Selector.Left)
+            PlayCard(HandCards(MatchIndex), Selector.Left)
         ElseIf PlayCardRight Then
-            PlayCard(DisplayCards(MatchIndex), Selector.Right)
+            PlayCard(HandCards(MatchIndex), Selector.Right)
         Else
-            ' When no displayed card fits either end, the played cards are discarded and the
-            ' method calls itself to choose again from the hand as it stands after the discard.
+            ' When no hand card fits either end, the played cards are discarded and the
+            ' method calls itself to choose again for the route as it stands after the discard.
             DiscardPlayedCards()
             PlayCardsAutomated()
         End If
     End Sub
 
     ''' <summary>
-    ''' Scores the current hand as a route when it is long enough; otherwise it ends scoring without
+    ''' Scores the current route when it is long enough; otherwise it ends scoring without
     ''' scoring anything.
     ''' </summary>
     Private Sub ScoreRouteAutomated()
         'Check if you have even place a single card, if so, can't score it, so end the turn. 
-        Dim HandCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag, CardsIndex())
+        Dim RouteCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag, CardsIndex())
         ' The threshold is the coach level in the Text of the player's Coach label, plus one,
-        ' and that Text must be numeric for CDbl to convert it. For example, with Text "2" a hand
-        ' of 3 or more cards is scored, while a hand of 2 goes to DoneScoring.
-        If HandCards.Length >= CInt(CDbl(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text) + 1) Then
-            ScoreRoute(HandCards)
+        ' and that Text must be numeric for CDbl to convert it. For example, with Text "2" a route
+        ' of 3 or more cards is scored, while a route of 2 goes to DoneScoring.
+        If RouteCards.Length >= CInt(CDbl(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text) + 1) Then
+            ScoreRoute(RouteCards)
         Else
             DoneScoring()
         End If

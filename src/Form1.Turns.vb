@@ -82,15 +82,15 @@ Partial Public Class Form1
     ''' round.
     ''' </summary>
     Private Sub NextRound()
-        Dim num As Integer
+        Dim seat As Integer
 
         m_PlayerTurn = 0
 
         ' All four seats are checked, including empty ones. InitializeSeat never runs for an empty
         ' seat, so its labels keep whatever text they already had.
-        For num = 0 To 3
-            If (PanelPlayers.Controls(num).Controls(PlayerInfo.Coach).Text = "7" OrElse _
-                PanelPlayers.Controls(num).Controls(PlayerInfo.Houses).Text = "0") Then
+        For seat = 0 To 3
+            If (PanelPlayers.Controls(seat).Controls(PlayerInfo.Coach).Text = "7" OrElse _
+                PanelPlayers.Controls(seat).Controls(PlayerInfo.Houses).Text = "0") Then
                 m_PlayerTurn = -1
                 Exit For
             End If
@@ -342,7 +342,7 @@ Partial Public Class Form1
     ''' the default False.
     ''' </summary>
     Private Function UpdateGameInfo() As Boolean
-        Dim maxHand, hand, nonePlayed As Integer
+        Dim maxHand, coach, nonePlayed As Integer
         Dim cards As CardsIndex()
         Dim playedCards As CardsIndex() = New CardsIndex() {}
 
@@ -350,7 +350,7 @@ Partial Public Class Form1
         ' For example, coach level 5 gives a limit of 6.
         maxHand = 3
         nonePlayed = 0
-        hand = 0
+        coach = 0
         cards = New CardsIndex() {}
 
         ' Until a card has been played this turn, the route counts one card longer, as if the
@@ -358,10 +358,10 @@ Partial Public Class Form1
         If CardsPlayed = 0 Then nonePlayed = 1
         If (PlayerTurn > -1) Then
             playedCards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
-            hand = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text
+            coach = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text
             cards = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Hand).Tag
         End If
-        If (hand >= maxHand) Then maxHand = hand + 1
+        If (coach >= maxHand) Then maxHand = coach + 1
 
 
         ' Wainright is offered only while no assistance is used. The counted route length L must
@@ -544,16 +544,16 @@ Partial Public Class Form1
                 ' if it links to the first route card, and the right selector if it links to the
                 ' last. The selectors sit just outside the played-cards panel.
                 If cards.Length > 0 Then
-                    Dim poss As Boolean = False
+                    Dim inRoute As Boolean = False
 
                     For n As Integer = 0 To cards.Length - 1
                         If cards(n) = card Then
-                            poss = True
+                            inRoute = True
                             Exit For
                         End If
                     Next
 
-                    If Not poss Then
+                    If Not inRoute Then
                         PanelCardSelector1.Left = PanelPlayedCards.Left - PanelCardSelector1.Width
                         PanelCardSelector2.Left = PanelPlayedCards.Left + PanelPlayedCards.Width
                         If CardsLink(card, cards(0)) Then PanelCardSelector1.Visible = True
@@ -641,25 +641,25 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub PlayCard(ByVal card As CardsIndex, ByVal side As Form1.Selector)
         Dim num As Integer
-        Dim tmp As CardsIndex()
+        Dim route As CardsIndex()
 
         RemoveCardFromHand(card)
 
-        tmp = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
-        num = tmp.Length
-        ReDim Preserve tmp(num)
+        route = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
+        num = route.Length
+        ReDim Preserve route(num)
 
         Select Case side
             Case Selector.Left
-                For n As Integer = tmp.Length - 2 To 0 Step -1
-                    tmp(n + 1) = tmp(n)
+                For n As Integer = route.Length - 2 To 0 Step -1
+                    route(n + 1) = route(n)
                 Next
-                tmp(0) = card
+                route(0) = card
             Case Selector.Right
-                tmp(num) = card
+                route(num) = card
         End Select
 
-        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag = tmp
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag = route
 
         PanelCardSelector1.Visible = False
         PanelCardSelector2.Visible = False
@@ -761,8 +761,8 @@ Partial Public Class Form1
     ''' route, the city list and the hand cards, the last to clear the marker dots.
     ''' </summary>
     Private Sub DiscardPlayedCards()
-        For Each tmp As CardsIndex In PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
-            Call DiscardCard(tmp)
+        For Each card As CardsIndex In PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
+            Call DiscardCard(card)
         Next
 
         PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag = New CardsIndex() {}
@@ -851,7 +851,7 @@ Partial Public Class Form1
     ''' step on.
     ''' </summary>
     Private Sub ScoreRoute(ByVal route() As CardsIndex)
-        Dim hand As Integer = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text
+        Dim coach As Integer = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text
         Dim cities() As CardsIndex = PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag
         Dim assistanceBonus As Integer = 0
 
@@ -860,10 +860,10 @@ Partial Public Class Form1
         ' For example, a value of 4 with a 3-card route and Wainright gives 5 > 4, so it becomes
         ' 5.
         If AssistanceSelected = AssistanceType.Wainright Then assistanceBonus = 2
-        If hand = 0 Then
-            hand = 3
-        ElseIf cities.Length + assistanceBonus > hand Then
-            hand += 1
+        If coach = 0 Then
+            coach = 3
+        ElseIf cities.Length + assistanceBonus > coach Then
+            coach += 1
         End If
 
         ' The cities are handled before DiscardPlayedCards empties the route array that cities
@@ -874,10 +874,10 @@ Partial Public Class Form1
         AddBonusChip(SelectBonusLengthChip(route.Length))
         AddBonusChip(SelectBonusEndGameChip())
         ' The change is logged only when the value actually changed.
-        If CInt(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text) <> hand Then
-            AddText(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Name).Text & " received coach: " & hand)
+        If CInt(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text) <> coach Then
+            AddText(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Name).Text & " received coach: " & coach)
         End If
-        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text = hand
+        PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text = coach
         PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Refresh()
 
         Call DiscardPlayedCards()

@@ -59,11 +59,10 @@ Partial Public Class Form1
     Friend WithEvents PanelBottomLeft As System.Windows.Forms.Panel
     Friend WithEvents PanelText As System.Windows.Forms.Panel
     ''' <summary>
-    ''' Both TextScroller and TextBox1 are Labels, despite the name TextBox1, so they display text
-    ''' and accept no typing.
+    ''' Both TextScroller and LabelLog are Labels, so they display text and accept no typing.
     ''' </summary>
     Friend WithEvents TextScroller As System.Windows.Forms.Label
-    Friend WithEvents TextBox1 As System.Windows.Forms.Label
+    Friend WithEvents LabelLog As System.Windows.Forms.Label
 
     'array to hold the connections between the provinces/cities
     Private CardLinks()() As CardsIndex = {

@@ -44,7 +44,7 @@ Public Class ComputerTests
                 Points += CInt(Chip.points)
             Next
             Assert.Equal(Points - CInt(Seat(Board, Player, 4).Text), CInt(Seat(Board, Player, 5).Text))
-            Assert.Contains(Seat(Board, Player, 0).Text & " received coach: 3", Board.TextBox1.Text)
+            Assert.Contains(Seat(Board, Player, 0).Text & " received coach: 3", Board.LabelLog.Text)
         Next
     End Sub
 
@@ -60,7 +60,7 @@ Public Class ComputerTests
         ClickHandCard(Board, "RedLinz")
         ClickOn(Board.PanelCardSelector1)
 
-        Assert.Contains("Bella received coach: 3", Board.TextBox1.Text)
+        Assert.Contains("Bella received coach: 3", Board.LabelLog.Text)
         Assert.Equal("Finish", Stage(Board))
         Assert.Equal("Game Over", Board.LabelTurnInfo.Text)
     End Sub

@@ -109,7 +109,7 @@ Public Class HumanTurnTests
         Board.ButtonScore.PerformClick()
 
         Assert.Equal("4", Seat(Board, 0, 3).Text)
-        Assert.Contains("Anna received coach: 4", Board.TextBox1.Text)
+        Assert.Contains("Anna received coach: 4", Board.LabelLog.Text)
     End Sub
 
     <Fact>
@@ -163,8 +163,8 @@ Public Class HumanTurnTests
 
         Assert.Equal("3", Seat(Board, 0, 3).Text)
         Assert.Equal("4", Seat(Board, 0, 5).Text)
-        Assert.Contains("Anna received coach: 3", Board.TextBox1.Text)
-        Assert.Contains("Anna received bonus chip: Route5(2)", Board.TextBox1.Text)
+        Assert.Contains("Anna received coach: 3", Board.LabelLog.Text)
+        Assert.Contains("Anna received bonus chip: Route5(2)", Board.LabelLog.Text)
         Assert.Equal(0, Seat(Board, 0, 2).Tag.Length)
         Assert.Equal("Place", Stage(Board))
         Assert.Equal(5, CType(Read(Board, "CitiesSelectedForPlacing"), Boolean()).Count(Function(Selected) Selected))
