@@ -178,9 +178,9 @@ Partial Public Class Form1
         'Check if you have even place a single card, if so, can't score it, so end the turn. 
         Dim RouteCards() As CardsIndex = CType(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Cities).Tag, CardsIndex())
         ' The threshold is the coach level in the Text of the player's Coach label, plus one,
-        ' and that Text must be numeric for CDbl to convert it. For example, with Text "2" a route
+        ' and that Text must be numeric for CInt to convert it. For example, with Text "2" a route
         ' of 3 or more cards is scored, while a route of 2 goes to DoneScoring.
-        If RouteCards.Length >= CInt(CDbl(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text) + 1) Then
+        If RouteCards.Length >= CInt(PanelPlayers.Controls(PlayerTurn).Controls(PlayerInfo.Coach).Text) + 1 Then
             ScoreRoute(RouteCards)
         Else
             DoneScoring()

@@ -425,7 +425,7 @@ Public Class Options
                     For z As Integer = 0 To seats.Length - 1
                         If seats(z) = seatValues(y) Then add = True
                     Next
-                    If add Then DirectCast(PanelSeat.Controls(x), ComboBox).Items.Add([Enum].ToObject(GetType(SeatNumber), seatValues(y)).ToString)
+                    If add Then DirectCast(PanelSeat.Controls(x), ComboBox).Items.Add(seatValues(y).ToString)
                 Next
 
                 ' Selecting by name restores the player's seat in the newly filled list.
